@@ -92,7 +92,8 @@ Public Class JobsTests
 		Dim texts = Messages(Sub() GetType(FileDialog).GetMethod("OnFileOk", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dialog, New Object() {New System.ComponentModel.CancelEventArgs()}))
 		Assert.Equal(2, texts.Count)
 		Assert.EndsWith(html, texts(0))
-		Assert.True(WaitFor(Function() File.Exists(html & ".pdf") AndAlso File.ReadAllText(html & ".pdf").Contains("%%EOF")))
-		Assert.StartsWith("%PDF", File.ReadAllText(html & ".pdf"))
+		Dim pdf As String = html & ".pdf"
+		Assert.True(WaitFor(Function() File.Exists(pdf) AndAlso File.ReadAllText(pdf).Contains("%%EOF")))
+		Assert.StartsWith("%PDF", File.ReadAllText(pdf))
 	End Sub
 End Class
