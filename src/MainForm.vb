@@ -12,7 +12,7 @@ Public Class MainForm
 	End Sub
 	Sub KonvertujHTMLDoPDFConvertHTMLToPDFToolStripMenuItemClick(sender As Object, e As EventArgs)
 		OpenFileDialog1.Title = "Zvolte HTML subor (Please Select a HTML File)"
-		OpenFileDialog1.InitialDirectory = "C:temp"
+		OpenFileDialog1.InitialDirectory = "C:\temp"
 		OpenFileDialog1.ShowDialog()
 	End Sub
 	Sub OProgrameToolStripMenuItemClick(sender As Object, e As EventArgs)
@@ -30,6 +30,7 @@ Public Class MainForm
 		 Dim myfileHTML As String
          Dim cmd As String
          myStream = OpenFileDialog1.OpenFile()
+         Try
 			' Appends ".pdf" to the full HTML name, so "b.html" becomes "b.html.pdf".
 			myFilePDF = OpenFileDialog1.FileName.ToString() & ".pdf"
 			myfileHTML = OpenFileDialog1.FileName.ToString()
@@ -64,9 +65,11 @@ Public Class MainForm
 				End If 
 			Next 
 			
+         Finally
             If (Not (myStream) Is Nothing) Then
                 myStream.Close()
             End If
+         End Try
 		
 	End Sub
 End Class

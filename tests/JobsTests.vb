@@ -89,11 +89,21 @@ Public Class JobsTests
 		Dim form As New MainForm()
 		Dim dialog = CType(GetType(MainForm).GetField("openFileDialog1", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form), OpenFileDialog)
 		dialog.FileName = html
-		Dim texts = Messages(Sub() GetType(FileDialog).GetMethod("OnFileOk", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dialog, New Object() {New System.ComponentModel.CancelEventArgs()}))
+		Dim fileOk As Action = Sub() GetType(FileDialog).GetMethod("OnFileOk", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dialog, New Object() {New System.ComponentModel.CancelEventArgs()})
+		Dim texts = Messages(fileOk)
 		Assert.Equal(2, texts.Count)
 		Assert.EndsWith(html, texts(0))
 		Dim pdf As String = html & ".pdf"
 		Assert.True(WaitFor(Function() File.Exists(pdf) AndAlso File.ReadAllText(pdf).Contains("%%EOF")))
 		Assert.StartsWith("%PDF", File.ReadAllText(pdf))
+		' With the converter missing the conversion fails, and the chosen file is closed all the same.
+		Dim converter As String = AppDomain.CurrentDomain.BaseDirectory & "wkhtmltopdf.exe"
+		File.Move(converter, converter & ".off")
+		Try
+			Assert.Throws(Of TargetInvocationException)(Sub() Messages(fileOk))
+		Finally
+			File.Move(converter & ".off", converter)
+		End Try
+		File.Open(html, FileMode.Open, FileAccess.ReadWrite, FileShare.None).Close()
 	End Sub
 End Class
