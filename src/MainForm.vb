@@ -32,8 +32,8 @@ Public Class MainForm
          myStream = OpenFileDialog1.OpenFile()
          Try
 			' Appends ".pdf" to the full HTML name, so "b.html" becomes "b.html.pdf".
-			myFilePDF = OpenFileDialog1.FileName.ToString() & ".pdf"
-			myfileHTML = OpenFileDialog1.FileName.ToString()
+			myFilePDF = OpenFileDialog1.FileName & ".pdf"
+			myfileHTML = OpenFileDialog1.FileName
 			MessageBox.Show("V tomto umiestnení sa pokúsim vytvoriť výsledné PDF: " & myfileHTML)
 			' Each path is quoted so spaces survive the command line.
 			cmd = """" & AppDomain.CurrentDomain.BaseDirectory & "wkhtmltopdf.exe"" """ & myfileHTML & """ """ & myFilePDF & """"
