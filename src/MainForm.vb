@@ -41,7 +41,7 @@ Public Class MainForm
 			
 			' Shell returns without waiting for the converter, so the folder may open before the
 			' PDF exists.
-			Dim iResult As Integer = Shell(cmd)
+			Shell(cmd)
 	
 			Dim subor() As String
 			Dim slovo As String
