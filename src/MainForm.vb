@@ -66,7 +66,7 @@ Public Class MainForm
 			Next 
 			
          Finally
-            If (Not (myStream) Is Nothing) Then
+            If myStream IsNot Nothing Then
                 myStream.Close()
             End If
          End Try
